@@ -47,7 +47,7 @@ Partial Friend Class ReinforcementForm
     ''' onward carry the section values, loads, material choice and reinforcement rows. The combined
     ''' factors replace the text, followed by "|!".
     ''' </summary>
-    Private Sub Text9_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub Text9_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Text9.TextChanged
         If i_bizi = 1 Then Exit Sub
         i_bizi = 1
         i_ndm = 1
@@ -353,7 +353,7 @@ Partial Friend Class ReinforcementForm
     ''' _Toolbar1_ButtonN as checked. The layout code under Else runs only for an item that is
     ''' already checked.
     ''' </summary>
-    Private Sub Toolbar1_ButtonClick(ByVal eventSender As Object, ByVal eventArgs As System.EventArgs)
+    Private Sub Toolbar1_ButtonClick(ByVal eventSender As Object, ByVal eventArgs As System.EventArgs) Handles _Toolbar1_Button1.Click, _Toolbar1_Button2.Click, _Toolbar1_Button3.Click, _Toolbar1_Button4.Click, _Toolbar1_Button5.Click, _Toolbar1_Button6.Click, _Toolbar1_Button7.Click
         Dim Button As ToolStripItem = eventSender
 
         If Button.Owner.Items.IndexOf(Button) = 1 And _Toolbar1_Button1.Checked <> -1 Then
@@ -561,11 +561,11 @@ Partial Friend Class ReinforcementForm
 
         End If
     End Sub
-    Private Sub ReinforcementForm_LocationChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ReinforcementForm_LocationChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.LocationChanged
 
     End Sub
 
-    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         ' The timer disables itself, so this runs once. It shows the form, repaints it and hides
         ' it again.
         Timer1.Enabled = False
@@ -576,7 +576,7 @@ Partial Friend Class ReinforcementForm
     End Sub
 
 
-    Private Sub Label25_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Label25_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Label25.Click
         ' The answer is written, as Format(Val(ss), "0"), into column 3 of every data row
         ' 1..Rows-2. The spare last row is skipped, and a cancelled or empty answer writes "0".
         ss = InputBox("Задайте новое значение d, мм", "d")
@@ -589,7 +589,7 @@ Partial Friend Class ReinforcementForm
     End Sub
 
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Dim kg2, ky2 As String
         kg2 = Text1.Text
         ky2 = Text2.Text
@@ -610,7 +610,7 @@ Partial Friend Class ReinforcementForm
     End Sub
 
 
-    Private Sub Command1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Command1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Command1.Click
         Dim kg2, ky2, kg5 As String
         ' ThirdValueText, Text1 and Text2 are saved here and restored after ndm_ras, so any change
         ' the calculation makes to them is undone.
@@ -627,17 +627,17 @@ Partial Friend Class ReinforcementForm
     End Sub
 
 
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         MsgBox("Нагрузки следует задавать относительной условного цента X0Y системы осей.", MsgBoxStyle.Information, "Нагрузки")
 
     End Sub
 
-    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         MsgBox("Для бетонного прямоугольного сечения для проверки требований п.7.1.4 СП63.13330.2018 задайте значение поперечной силы Qx и Qy. Усилия Qx и Qy действуют в плоскости моментов Mx и My соответственно.", MsgBoxStyle.Information, "Нагрузки")
 
     End Sub
 
-    Private Sub Check2_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub Check2_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Check2.CheckedChanged
 
         ' The two extra inputs are usable only when both toolbar item 1 and Check2 are checked.
         If _Toolbar1_Button1.Checked = True And Check2.Checked = True Then
@@ -655,7 +655,7 @@ Partial Friend Class ReinforcementForm
 
     End Sub
 
-    Private Sub TextBox1_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub TextBox1_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TextBox1.TextChanged
 
         Dim Text As String
         Dim semi As Short
@@ -676,7 +676,7 @@ Partial Friend Class ReinforcementForm
     End Sub
 
 
-    Private Sub TextBox2_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub TextBox2_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TextBox2.TextChanged
         Dim Text As String
         Dim semi As Short
         Text = TextBox2.Text
@@ -691,6 +691,9 @@ Partial Friend Class ReinforcementForm
             TextBox2.SelectionLength = 0
         End If
 
+    End Sub
+
+    Private Sub Command4_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command4.Click
     End Sub
 
 End Class
