@@ -693,7 +693,23 @@ Partial Friend Class ReinforcementForm
 
     End Sub
 
+    ''' <summary>
+    ''' Places i_bur_kol_ndm bars of diameter i_bur_diam_ndm evenly on a circle of diameter
+    ''' i_bur_d_ndm about X0Y, the first at jugol degrees, with the steel of balka.Text1(5) and (6).
+    ''' </summary>
     Private Sub Command4_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command4.Click
+        Dim i, c As Short
+        Dim fi As Double
+        ResultGrid.Rows = i_bur_kol_ndm + 2
+        For i = 1 To i_bur_kol_ndm
+            fi = (jugol + 360 * (i - 1) / i_bur_kol_ndm) * Math.PI / 180
+            Dim Cells() As String = {Str(i), Format(i_bur_d_ndm / 2 * Math.Cos(fi), "0.0"), Format(i_bur_d_ndm / 2 * Math.Sin(fi), "0.0"), CStr(i_bur_diam_ndm), "", balka.Text1(5).Text, balka.Text1(6).Text, "0.025"}
+            ResultGrid.Row = i
+            For c = 0 To 7
+                ResultGrid.Col = c
+                ResultGrid.Text = Cells(c)
+            Next c
+        Next i
     End Sub
 
 End Class
