@@ -82,9 +82,9 @@ Partial Friend Class ReinforcementForm
 
         ' Each pass of this loop handles one load set. The first pass starts at field -4; later
         ' passes restart at field 1 and skip the header.
+        simv = -4
         Do
 
-            simv = -4
             ' Builds AA1 one character at a time until it ends with "|". That field is then
             ' handled, and AA1 is cleared for the next field.
             For i = j To Len(AA)
@@ -201,6 +201,7 @@ Partial Friend Class ReinforcementForm
                             ResultGrid.Rows = 1
                             ResultGrid.Rows = 2
                             ResultGrid.Row = 1
+                            nz = -1
                             If fFn = True Then
 
                                 TextBox1.Text = AA1
@@ -211,7 +212,6 @@ Partial Friend Class ReinforcementForm
                                 If Val(AA1) > 0 Then ResultGrid.Rows = CInt(Val(AA1) + 2)
                                 If Val(AA1) = 0 Then Exit For
 
-                                nz = -1
                                 kk = 0
 
                                 ' In mode 1 the count is stored in i_bur_kol_ndm, the grid is
@@ -227,8 +227,8 @@ Partial Friend Class ReinforcementForm
                             End If
 
 
-                        ' In the row path, nz is set to -1 at field 10. Because nz and simv then
-                        ' grow together, 11 + nz equals simv for every later field of the set, so
+                        ' nz is set to -1 at field 10 in both paths. Because nz and simv then grow
+                        ' together, 11 + nz equals simv for every later field of the set, so Qy or
                         ' each row field lands here.
                         Case 11 + nz
                             If fFn = True Then
@@ -296,8 +296,6 @@ Partial Friend Class ReinforcementForm
             ' is never carried into this one.
             nkfn = 0
             nkfm = 0
-            nkfn_ = 0
-            nkfm_ = 0
 
             Command1_Click(Command1, New System.EventArgs())
 
