@@ -37,8 +37,13 @@ Module Module1
         ' Fibers: the concrete cells, then the bars. fRt and fRc cap the stress in tension and in
         ' compression, fE0 is the initial modulus, fEu the bar's ultimate strain and fRow its grid row.
         Dim nMax As Integer = Cells * Cells + g.Rows
-        Dim fx(nMax), fy(nMax), fa(nMax), fE0(nMax), fRt(nMax), fRc(nMax), fEu(nMax), fE(nMax) As Double
+        Dim fx(nMax), fy(nMax), fa(nMax), fE0(nMax), fRt(nMax), fRc(nMax), fEu(nMax) As Double
         Dim fRow(nMax) As Integer
+        Dim settled As Boolean
+        ' The strain of a fiber, and its stress by the two-line diagram of its material.
+        Dim p() As Double = {0, 0, 0}
+        Dim Strain = Function(fiber As Integer) p(0) + p(1) * fy(fiber) + p(2) * fx(fiber)
+        Dim Stress = Function(fiber As Integer, eps As Double) Math.Max(-fRc(fiber), Math.Min(fRt(fiber), fE0(fiber) * eps))
 
         For i = 1 To 16
             If balka.m(i).Checked Then
@@ -118,14 +123,13 @@ Module Module1
 
             ' Loads in N and N·mm, tension positive.
             Dim F() As Double = {Val(.ThirdValueText.Text) * 1000 * If(.PositiveCheck.Checked, -1, 1), Val(.Text1.Text) * 1000000.0, Val(.Text2.Text) * 1000000.0}
-            Dim p() As Double = {0, 0, 0}
             Dim Km(2, 2) As Double
             ' Strain e = p(0) + p(1)·y + p(2)·x; each pass solves Km·p = F with the fibers' secant moduli.
             For pass = 1 To 500
                 Array.Clear(Km, 0, 9)
                 For k = 0 To nf - 1
-                    e = p(0) + p(1) * fy(k) + p(2) * fx(k)
-                    E0 = fa(k) * If(e = 0, fE0(k), Math.Max(-fRc(k), Math.Min(fRt(k), fE0(k) * e)) / e)
+                    e = Strain(k)
+                    E0 = fa(k) * If(e = 0, fE0(k), Stress(k, e) / e)
                     Km(0, 0) += E0 : Km(0, 1) += E0 * fy(k) : Km(0, 2) += E0 * fx(k)
                     Km(1, 1) += E0 * fy(k) * fy(k) : Km(1, 2) += E0 * fx(k) * fy(k) : Km(2, 2) += E0 * fx(k) * fx(k)
                 Next k
@@ -139,10 +143,11 @@ Module Module1
                     scale += Math.Abs(E0) * If(i = 0, 1, Ln)
                     p(i) = E0
                 Next i
-                If Not scale <= 1 Or delta <= 0.000001 * scale Then Exit For
+                settled = scale <= 1 And delta <= 0.000001 * scale
+                If settled Or Not scale <= 1 Then Exit For
             Next pass
 
-            If Not scale <= 1 Or Not delta <= 0.000001 * scale Or e = 0 Then
+            If Not settled Then
                 nkfn = -1
                 nkfm = -1
             Else
@@ -152,11 +157,11 @@ Module Module1
                 eMin = Double.MaxValue
                 nkfm = 0
                 For k = 0 To nf - 1
-                    e = p(0) + p(1) * fy(k) + p(2) * fx(k)
+                    e = Strain(k)
                     If fRow(k) > 0 Then
                         nkfm = Math.Max(nkfm, Math.Abs(e) / fEu(k))
                         g.Row = fRow(k) : g.Col = 4
-                        g.Text = Format(Math.Max(-fRc(k), Math.Min(fRt(k), Es * e)) * If(.CheckBox1.Checked, -1, 1), "0.0")
+                        g.Text = Format(Stress(k, e) * If(.CheckBox1.Checked, -1, 1), "0.0")
                     Else
                         eMax = Math.Max(eMax, -e)
                         eMin = Math.Min(eMin, -e)
