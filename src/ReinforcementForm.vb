@@ -74,8 +74,11 @@ Partial Friend Class ReinforcementForm
         End If
 
         ' A trailing "!" marks text this method wrote back as a result, so it is never parsed
-        ' again as input.
-        If LCase(Microsoft.VisualBasic.Right(AA, 1)) = "!" Then Exit Sub
+        ' again as input; the busy flag is cleared so that the next input is read.
+        If LCase(Microsoft.VisualBasic.Right(AA, 1)) = "!" Then
+            i_bizi = 0
+            Exit Sub
+        End If
         Dim AA1 As String
         AA1 = ""
         j = 1

@@ -35,6 +35,8 @@ Public Class Text9Tests
 
     <Fact> Public Sub PileStringPlacesBarsOnCircle()
         Dim f = ReinforcementFormTests.NewForm()
+        ' A result handed back first must not stop the next string from being read.
+        f.Text9.Text = "0.5|0.5|!"
         f.Text9.Text = "0|20|50|1|1|0|600|1500|100|0|435|400|5|0|8|"
         Assert.True(f._Toolbar1_Button6.Checked)
         Assert.Equal(10, f.ResultGrid.Rows)
