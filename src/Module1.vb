@@ -29,7 +29,7 @@ Module Module1
         Dim shape, n, i, j, k, nf, nb, pass As Integer
         Dim b, h, t1, t2, t3, t4, Dout, Din, bw, bh, x, y, Rb, Rbt, e, E0, Ln, scale, delta As Double
         Dim inside As Boolean
-        Dim g As AxMSFlexGridLib.AxMSFlexGrid = ReinforcementForm.ResultGrid
+        Dim g As AxMSFlexGridLib.AxMSFlexGrid = ReinforcementForm.BarsGrid
         Dim Cell = Function(c As Integer) As Double
                        g.Col = c
                        Return Val(g.Text)
@@ -56,8 +56,8 @@ Module Module1
             For shape = 1 To 7
                 If CType(.Toolbar1.Items(shape), ToolStripButton).Checked Then Exit For
             Next shape
-            b = Val(.FirstValueText.Text)
-            h = Val(.SecondValueText.Text)
+            b = Val(.WidthText.Text)
+            h = Val(.HeightText.Text)
             n = Math.Max(1, CInt(Val(.CountText.Text)))
             t1 = Val(.Text5(0).Text)
             t2 = Val(.Text5(1).Text)
@@ -122,7 +122,7 @@ Module Module1
             Next k
 
             ' Loads in N and N·mm, tension positive.
-            Dim F() As Double = {Val(.ThirdValueText.Text) * 1000 * If(.PositiveCheck.Checked, -1, 1), Val(.Text1.Text) * 1000000.0, Val(.Text2.Text) * 1000000.0}
+            Dim F() As Double = {Val(.AxialForceText.Text) * 1000 * If(.CompressionPositiveCheck.Checked, -1, 1), Val(.Text1.Text) * 1000000.0, Val(.Text2.Text) * 1000000.0}
             Dim Km(2, 2) As Double
             ' Strain e = p(0) + p(1)·y + p(2)·x; each pass solves Km·p = F with the fibers' secant moduli.
             For pass = 1 To 500

@@ -55,8 +55,8 @@
         Me._Label1_6 = New System.Windows.Forms.Label()
         Me._Label1_7 = New System.Windows.Forms.Label()
         Me.Label2 = New System.Windows.Forms.Label()
-        Me.FirstValueText = New System.Windows.Forms.TextBox()
-        Me.SecondValueText = New System.Windows.Forms.TextBox()
+        Me.WidthText = New System.Windows.Forms.TextBox()
+        Me.HeightText = New System.Windows.Forms.TextBox()
         Me.CountText = New System.Windows.Forms.TextBox()
         Me._Text5_0 = New System.Windows.Forms.TextBox()
         Me._Text5_1 = New System.Windows.Forms.TextBox()
@@ -67,11 +67,11 @@
         Me.Label3 = New System.Windows.Forms.Label()
         Me.Label4 = New System.Windows.Forms.Label()
         Me.Label5 = New System.Windows.Forms.Label()
-        Me.ThirdValueText = New System.Windows.Forms.TextBox()
+        Me.AxialForceText = New System.Windows.Forms.TextBox()
         Me.Text1 = New System.Windows.Forms.TextBox()
         Me.Text2 = New System.Windows.Forms.TextBox()
         Me.Button2 = New System.Windows.Forms.Button()
-        Me.PositiveCheck = New System.Windows.Forms.CheckBox()
+        Me.CompressionPositiveCheck = New System.Windows.Forms.CheckBox()
         Me.CheckBox1 = New System.Windows.Forms.CheckBox()
         Me.Check2 = New System.Windows.Forms.CheckBox()
         Me.Button3 = New System.Windows.Forms.Button()
@@ -85,7 +85,7 @@
         Me.Label25 = New System.Windows.Forms.Label()
         Me.Label17 = New System.Windows.Forms.Label()
         Me.Text8 = New System.Windows.Forms.TextBox()
-        Me.ResultGrid = New AxMSFlexGridLib.AxMSFlexGrid()
+        Me.BarsGrid = New AxMSFlexGridLib.AxMSFlexGrid()
         Me.Text9 = New System.Windows.Forms.TextBox()
         Me.Timer1 = New System.Windows.Forms.Timer(Me.components)
         '
@@ -143,8 +143,8 @@
         Me.Label1.SetIndex(Me._Label1_5, CType(5, Short))
         Me.Label1.SetIndex(Me._Label1_6, CType(6, Short))
         Me.Label1.SetIndex(Me._Label1_7, CType(7, Short))
-        Me.FirstValueText.Location = New System.Drawing.Point(370, 35)
-        Me.SecondValueText.Location = New System.Drawing.Point(370, 60)
+        Me.WidthText.Location = New System.Drawing.Point(370, 35)
+        Me.HeightText.Location = New System.Drawing.Point(370, 60)
         Me.CountText.Location = New System.Drawing.Point(370, 85)
         Me._Text5_0.Location = New System.Drawing.Point(370, 110)
         Me._Text5_1.Location = New System.Drawing.Point(370, 135)
@@ -163,7 +163,7 @@
         '
         Me.Label3.Location = New System.Drawing.Point(485, 38)
         Me.Label3.Text = "N, кН"
-        Me.ThirdValueText.Location = New System.Drawing.Point(585, 35)
+        Me.AxialForceText.Location = New System.Drawing.Point(585, 35)
         Me.Label4.Location = New System.Drawing.Point(485, 63)
         Me.Label4.Text = "Mx, кН·м"
         Me.Text1.Location = New System.Drawing.Point(585, 60)
@@ -173,9 +173,9 @@
         Me.Button2.Location = New System.Drawing.Point(690, 60)
         Me.Button2.Size = New System.Drawing.Size(25, 23)
         Me.Button2.Text = "?"
-        Me.PositiveCheck.AutoSize = True
-        Me.PositiveCheck.Location = New System.Drawing.Point(485, 112)
-        Me.PositiveCheck.Text = "Сжатие N > 0"
+        Me.CompressionPositiveCheck.AutoSize = True
+        Me.CompressionPositiveCheck.Location = New System.Drawing.Point(485, 112)
+        Me.CompressionPositiveCheck.Text = "Сжатие N > 0"
         Me.CheckBox1.AutoSize = True
         Me.CheckBox1.Location = New System.Drawing.Point(485, 137)
         Me.CheckBox1.Text = "Сжатие σs > 0"
@@ -219,12 +219,12 @@
         Me.Text8.Size = New System.Drawing.Size(200, 20)
         Me.Text8.Visible = False
         '
-        'ResultGrid
+        'BarsGrid
         '
-        Me.ResultGrid.FormatString = "№|X, мм|Y, мм|d, мм|σs, МПа|Rs, МПа|Rsc, МПа|εs,ult"
-        Me.ResultGrid.Rows = 2
-        Me.ResultGrid.Location = New System.Drawing.Point(12, 315)
-        Me.ResultGrid.Size = New System.Drawing.Size(885, 200)
+        Me.BarsGrid.FormatString = "№|X, мм|Y, мм|d, мм|σs, МПа|Rs, МПа|Rsc, МПа|εs,ult"
+        Me.BarsGrid.Rows = 2
+        Me.BarsGrid.Location = New System.Drawing.Point(12, 315)
+        Me.BarsGrid.Size = New System.Drawing.Size(885, 200)
         '
         'Text9
         '
@@ -245,8 +245,8 @@
         Me.Controls.Add(Me._Label1_6)
         Me.Controls.Add(Me._Label1_7)
         Me.Controls.Add(Me.Label2)
-        Me.Controls.Add(Me.FirstValueText)
-        Me.Controls.Add(Me.SecondValueText)
+        Me.Controls.Add(Me.WidthText)
+        Me.Controls.Add(Me.HeightText)
         Me.Controls.Add(Me.CountText)
         Me.Controls.Add(Me._Text5_0)
         Me.Controls.Add(Me._Text5_1)
@@ -257,11 +257,11 @@
         Me.Controls.Add(Me.Label3)
         Me.Controls.Add(Me.Label4)
         Me.Controls.Add(Me.Label5)
-        Me.Controls.Add(Me.ThirdValueText)
+        Me.Controls.Add(Me.AxialForceText)
         Me.Controls.Add(Me.Text1)
         Me.Controls.Add(Me.Text2)
         Me.Controls.Add(Me.Button2)
-        Me.Controls.Add(Me.PositiveCheck)
+        Me.Controls.Add(Me.CompressionPositiveCheck)
         Me.Controls.Add(Me.CheckBox1)
         Me.Controls.Add(Me.Check2)
         Me.Controls.Add(Me.Button3)
@@ -275,7 +275,7 @@
         Me.Controls.Add(Me.Label25)
         Me.Controls.Add(Me.Label17)
         Me.Controls.Add(Me.Text8)
-        Me.Controls.Add(Me.ResultGrid)
+        Me.Controls.Add(Me.BarsGrid)
         Me.Controls.Add(Me.Text9)
         Me.Text = "Проверка армированного сечения"
     End Sub

@@ -8,18 +8,18 @@ Partial Friend Class ReinforcementForm
     Dim i_bizi, rej As Short
 
     Public WithEvents Text9 As System.Windows.Forms.TextBox
-    Public WithEvents PositiveCheck As System.Windows.Forms.CheckBox
+    Public WithEvents CompressionPositiveCheck As System.Windows.Forms.CheckBox
     Public WithEvents Command1 As System.Windows.Forms.Button
     Public WithEvents Check2 As System.Windows.Forms.CheckBox
     Public WithEvents Text8 As System.Windows.Forms.TextBox
     Public WithEvents Label17 As System.Windows.Forms.Label
     Public WithEvents Command4 As System.Windows.Forms.Button
-    Public WithEvents ResultGrid As AxMSFlexGridLib.AxMSFlexGrid
+    Public WithEvents BarsGrid As AxMSFlexGridLib.AxMSFlexGrid
     Public WithEvents Text2 As System.Windows.Forms.TextBox
     Public WithEvents Text1 As System.Windows.Forms.TextBox
-    Public WithEvents ThirdValueText As System.Windows.Forms.TextBox
-    Public WithEvents SecondValueText As System.Windows.Forms.TextBox
-    Public WithEvents FirstValueText As System.Windows.Forms.TextBox
+    Public WithEvents AxialForceText As System.Windows.Forms.TextBox
+    Public WithEvents HeightText As System.Windows.Forms.TextBox
+    Public WithEvents WidthText As System.Windows.Forms.TextBox
     Public WithEvents Image1 As System.Windows.Forms.PictureBox
     Public WithEvents CountText As System.Windows.Forms.TextBox
     Public WithEvents Label2 As System.Windows.Forms.Label
@@ -105,11 +105,11 @@ Partial Friend Class ReinforcementForm
                             ' clears both.
                             i_ndm_otch = Val(AA1)
                             If Val(AA1) >= 0 Then
-                                PositiveCheck.Checked = True
+                                CompressionPositiveCheck.Checked = True
                                 CheckBox1.Checked = True
                             Else
 
-                                PositiveCheck.Checked = False
+                                CompressionPositiveCheck.Checked = False
                                 CheckBox1.Checked = False
                             End If
                         Case -3
@@ -147,10 +147,10 @@ Partial Friend Class ReinforcementForm
                             nz2 = Val(AA1)
                             nz1 = 1
                         Case 1
-                            FirstValueText.Text = AA1
+                            WidthText.Text = AA1
 
                         Case 2
-                            SecondValueText.Text = AA1
+                            HeightText.Text = AA1
                             ' In mode 1, field 2 also goes to Text5(4), and i_bur_d_ndm becomes
                             ' the field value minus twice the header value. For example, 400 with
                             ' a header value of 50 gives 400 - 100 = 300.
@@ -159,7 +159,7 @@ Partial Friend Class ReinforcementForm
                                 i_bur_d_ndm = Val(AA1) - i_bur_d_ndm * 2
                             End If
                         Case 3
-                            ThirdValueText.Text = AA1
+                            AxialForceText.Text = AA1
                         Case 4
                             Text1.Text = AA1
 
@@ -201,9 +201,9 @@ Partial Friend Class ReinforcementForm
 
                             ' Setting Rows to 1 and then 2 drops every earlier data row and leaves
                             ' one empty row under the header, with Row placed on it.
-                            ResultGrid.Rows = 1
-                            ResultGrid.Rows = 2
-                            ResultGrid.Row = 1
+                            BarsGrid.Rows = 1
+                            BarsGrid.Rows = 2
+                            BarsGrid.Row = 1
                             nz = -1
                             If fFn = True Then
 
@@ -212,7 +212,7 @@ Partial Friend Class ReinforcementForm
                                 ' For n rows the grid gets n + 2 rows: the header, data rows 1..n,
                                 ' and one spare row. Row Rows - 2 is therefore the last data row.
                                 ' A count of 0 ends this set's parsing with no rows.
-                                If Val(AA1) > 0 Then ResultGrid.Rows = CInt(Val(AA1) + 2)
+                                If Val(AA1) > 0 Then BarsGrid.Rows = CInt(Val(AA1) + 2)
                                 If Val(AA1) = 0 Then Exit For
 
                                 kk = 0
@@ -222,8 +222,8 @@ Partial Friend Class ReinforcementForm
                                 ' row fields.
                                 If iTR = 1 Then
                                     i_bur_kol_ndm = Val(AA1)
-                                    ResultGrid.Rows = 1
-                                    ResultGrid.Rows = 2
+                                    BarsGrid.Rows = 1
+                                    BarsGrid.Rows = 2
                                     Command4_Click(Command4, New System.EventArgs())
                                     Exit For
                                 End If
@@ -242,23 +242,23 @@ Partial Friend Class ReinforcementForm
                             ' kk counts the fields of one row, 1 to 5. Str puts a space before a
                             ' positive number, so row 1 is written as " 1" in column 0.
                             If kk = 1 Then '  Тестим то количество.
-                                ResultGrid.Col = 0
-                                ResultGrid.Text = Str(ResultGrid.Row)
-                                ResultGrid.Col = 1
-                                ResultGrid.Text = AA1
+                                BarsGrid.Col = 0
+                                BarsGrid.Text = Str(BarsGrid.Row)
+                                BarsGrid.Col = 1
+                                BarsGrid.Text = AA1
                             End If
                             If kk > 1 And kk < 4 Then
-                                ResultGrid.Col = kk
-                                ResultGrid.Text = AA1
+                                BarsGrid.Col = kk
+                                BarsGrid.Text = AA1
                             End If
                             ' Fields 4 and 5 go to columns 5 and 6, so column 4 is left untouched.
                             ' With field 5, column 7 also gets the fixed text "0.025".
                             If kk >= 4 Then
-                                ResultGrid.Col = kk + 1
-                                ResultGrid.Text = AA1
+                                BarsGrid.Col = kk + 1
+                                BarsGrid.Text = AA1
                                 If kk = 5 Then
-                                    ResultGrid.Col = 7
-                                    ResultGrid.Text = "0.025"
+                                    BarsGrid.Col = 7
+                                    BarsGrid.Text = "0.025"
                                 End If
                             End If
 
@@ -267,9 +267,9 @@ Partial Friend Class ReinforcementForm
                             ' row. With a count of 2, ten row fields fill rows 1 and 2, and then
                             ' parsing of the set stops.
                             If kk = 5 Then
-                                If ResultGrid.Row < ResultGrid.Rows - 2 Then
+                                If BarsGrid.Row < BarsGrid.Rows - 2 Then
                                     kk = 0
-                                    ResultGrid.Row = ResultGrid.Row + 1
+                                    BarsGrid.Row = BarsGrid.Row + 1
                                 Else
                                     Exit For
                                 End If
@@ -375,7 +375,7 @@ Partial Friend Class ReinforcementForm
         Else
             Dim msgb As Short
             ' For item 1, all of Label1(1..7), CountText and Text5(0..5) are disabled, and only
-            ' the first two value boxes stay enabled. Every other item clears Check2, and
+            ' WidthText and HeightText stay enabled. Every other item clears Check2, and
             ' Check2_CheckedChanged pairs Check2 with _Toolbar1_Button1.
             If Button.Owner.Items.IndexOf(Button) = 1 Then
                 Image1.Image = Image.FromFile(sdir_ + "s1-1.gif")
@@ -389,8 +389,8 @@ Partial Friend Class ReinforcementForm
 
                 Label1(0).Enabled = True
                 Label2.Enabled = True
-                FirstValueText.Enabled = True
-                SecondValueText.Enabled = True
+                WidthText.Enabled = True
+                HeightText.Enabled = True
                 _Toolbar1_Button2.Checked = False
                 _Toolbar1_Button3.Checked = False
                 _Toolbar1_Button4.Checked = False
@@ -422,8 +422,8 @@ Partial Friend Class ReinforcementForm
 
                 Label1(0).Enabled = True
                 Label2.Enabled = True
-                FirstValueText.Enabled = True
-                SecondValueText.Enabled = True
+                WidthText.Enabled = True
+                HeightText.Enabled = True
                 _Toolbar1_Button1.Checked = False
                 _Toolbar1_Button3.Checked = False
                 _Toolbar1_Button4.Checked = False
@@ -450,8 +450,8 @@ Partial Friend Class ReinforcementForm
 
                 Label1(0).Enabled = True
                 Label2.Enabled = True
-                FirstValueText.Enabled = True
-                SecondValueText.Enabled = True
+                WidthText.Enabled = True
+                HeightText.Enabled = True
                 _Toolbar1_Button2.Checked = False
                 _Toolbar1_Button1.Checked = False
                 _Toolbar1_Button4.Checked = False
@@ -460,7 +460,7 @@ Partial Friend Class ReinforcementForm
                 _Toolbar1_Button7.Checked = False
             End If
 
-            ' Items 4 and 5 enable Text5(0..3) but disable CountText, SecondValueText, Label2 and
+            ' Items 4 and 5 enable Text5(0..3) but disable CountText, HeightText, Label2 and
             ' Label1(1).
             If Button.Owner.Items.IndexOf(Button) = 4 Or Button.Owner.Items.IndexOf(Button) = 5 Then
 
@@ -502,11 +502,11 @@ Partial Friend Class ReinforcementForm
                 Label2.Enabled = False
                 Label1(1).Enabled = False
                 Text5(0).Enabled = True
-                FirstValueText.Enabled = True
-                SecondValueText.Enabled = False
+                WidthText.Enabled = True
+                HeightText.Enabled = False
             End If
 
-            ' Items 6 and 7 disable the first-value inputs and switch to Label1(6..7) and
+            ' Items 6 and 7 disable the width and height inputs and switch to Label1(6..7) and
             ' Text5(4..5).
             If Button.Owner.Items.IndexOf(Button) = 6 Or Button.Owner.Items.IndexOf(Button) = 7 Then
 
@@ -547,8 +547,8 @@ Partial Friend Class ReinforcementForm
 
                 Label1(0).Enabled = False
                 Label2.Enabled = False
-                FirstValueText.Enabled = False
-                SecondValueText.Enabled = False
+                WidthText.Enabled = False
+                HeightText.Enabled = False
                 ' Item 6 leaves only Label1(6) and Text5(4) enabled.
                 If Button.Owner.Items.IndexOf(Button) = 6 Then
                     For msgb = 7 To 7
@@ -582,10 +582,10 @@ Partial Friend Class ReinforcementForm
         ' 1..Rows-2. The spare last row is skipped, and a cancelled or empty answer writes "0".
         ss = InputBox("Задайте новое значение d, мм", "d")
         Dim i As Short
-        ResultGrid.Col = 3
-        For i = 1 To ResultGrid.Rows - 2
-            ResultGrid.Row = i
-            ResultGrid.Text = Format(Val(ss), "0")
+        BarsGrid.Col = 3
+        For i = 1 To BarsGrid.Rows - 2
+            BarsGrid.Row = i
+            BarsGrid.Text = Format(Val(ss), "0")
         Next i
     End Sub
 
@@ -613,16 +613,16 @@ Partial Friend Class ReinforcementForm
 
     Private Sub Command1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Command1.Click
         Dim kg2, ky2, kg5 As String
-        ' ThirdValueText, Text1 and Text2 are saved here and restored after ndm_ras, so any change
+        ' AxialForceText, Text1 and Text2 are saved here and restored after ndm_ras, so any change
         ' the calculation makes to them is undone.
-        kg5 = ThirdValueText.Text
+        kg5 = AxialForceText.Text
         kg2 = Text1.Text
         ky2 = Text2.Text
         ' With only one grid row after the header and item 1 checked, Check2 is set, which
         ' Check2_CheckedChanged uses to enable TextBox1 and TextBox2.
-        If ResultGrid.Rows = 2 And _Toolbar1_Button1.Checked = True Then Check2.Checked = True
+        If BarsGrid.Rows = 2 And _Toolbar1_Button1.Checked = True Then Check2.Checked = True
         ndm_ras()
-        ThirdValueText.Text = kg5
+        AxialForceText.Text = kg5
         Text1.Text = kg2
         Text2.Text = ky2
     End Sub
@@ -701,14 +701,14 @@ Partial Friend Class ReinforcementForm
     Private Sub Command4_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command4.Click
         Dim i, c As Short
         Dim fi As Double
-        ResultGrid.Rows = i_bur_kol_ndm + 2
+        BarsGrid.Rows = i_bur_kol_ndm + 2
         For i = 1 To i_bur_kol_ndm
             fi = (jugol + 360 * (i - 1) / i_bur_kol_ndm) * Math.PI / 180
             Dim Cells() As String = {Str(i), Format(i_bur_d_ndm / 2 * Math.Cos(fi), "0.0"), Format(i_bur_d_ndm / 2 * Math.Sin(fi), "0.0"), CStr(i_bur_diam_ndm), "", balka.Text1(5).Text, balka.Text1(6).Text, "0.025"}
-            ResultGrid.Row = i
+            BarsGrid.Row = i
             For c = 0 To 7
-                ResultGrid.Col = c
-                ResultGrid.Text = Cells(c)
+                BarsGrid.Col = c
+                BarsGrid.Text = Cells(c)
             Next c
         Next i
     End Sub

@@ -15,14 +15,14 @@ Public Class ReinforcementFormTests
         Dim f = NewForm()
         f._Toolbar1_Button6.PerformClick()
         Assert.True(f.Text5(4).Enabled)
-        Assert.False(f.Text5(5).Enabled Or f.FirstValueText.Enabled Or f._Toolbar1_Button1.Checked)
+        Assert.False(f.Text5(5).Enabled Or f.WidthText.Enabled Or f._Toolbar1_Button1.Checked)
         f.Image1.Image = Nothing
         f._Toolbar1_Button7.PerformClick()
         Assert.True(f.Text5(5).Enabled And f.Label1(7).Enabled)
         Assert.False(f._Toolbar1_Button6.Checked)
         Assert.NotNull(f.Image1.Image)
         f._Toolbar1_Button1.PerformClick()
-        Assert.True(f.FirstValueText.Enabled And f.SecondValueText.Enabled)
+        Assert.True(f.WidthText.Enabled And f.HeightText.Enabled)
         Assert.False(f.Text5(4).Enabled Or f.CountText.Enabled Or f._Toolbar1_Button7.Checked)
     End Sub
 

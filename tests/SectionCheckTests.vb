@@ -4,7 +4,7 @@ Public Class SectionCheckTests
 
     ''' <summary>Puts four Ø20 bars (Rs 435, Rsc 400) at (±150, ±150) in the grid.</summary>
     Private Shared Sub FourBars(ByVal f As ReinforcementForm)
-        Dim g = f.ResultGrid
+        Dim g = f.BarsGrid
         g.Rows = 6
         For r = 1 To 4
             g.Row = r
@@ -18,11 +18,11 @@ Public Class SectionCheckTests
 
     <Fact> Public Sub Command1ChecksRectangleWithFourBars()
         Dim f = ReinforcementFormTests.NewForm()
-        f.FirstValueText.Text = "400"
-        f.SecondValueText.Text = "400"
-        f.ThirdValueText.Text = "500"
+        f.WidthText.Text = "400"
+        f.HeightText.Text = "400"
+        f.AxialForceText.Text = "500"
         f.Text1.Text = "100"
-        f.PositiveCheck.Checked = True
+        f.CompressionPositiveCheck.Checked = True
         f.CheckBox1.Checked = True
         FourBars(f)
         f.Command1.PerformClick()
@@ -30,11 +30,11 @@ Public Class SectionCheckTests
         Dim factors() As String = f.Text8.Text.Split(";"c)
         Assert.InRange(Val(factors(0)), 0.01, 0.99)
         Assert.InRange(Val(factors(1)), 0.01, 0.99)
-        f.ResultGrid.Col = 4
-        f.ResultGrid.Row = 1
-        Assert.True(Val(f.ResultGrid.Text) > 0, "bottom bar compressed")
-        f.ResultGrid.Row = 4
-        Assert.True(Val(f.ResultGrid.Text) < 0, "top bar in tension")
+        f.BarsGrid.Col = 4
+        f.BarsGrid.Row = 1
+        Assert.True(Val(f.BarsGrid.Text) > 0, "bottom bar compressed")
+        f.BarsGrid.Row = 4
+        Assert.True(Val(f.BarsGrid.Text) < 0, "top bar in tension")
     End Sub
 
     <Fact> Public Sub CentricCompressionJustUnderAndOverCapacity()
@@ -51,18 +51,18 @@ Public Class SectionCheckTests
         For s = 0 To 6
             Dim f = ReinforcementFormTests.NewForm()
             f.Toolbar1.Items(CInt(cases(s, 0))).PerformClick()
-            f.FirstValueText.Text = CStr(cases(s, 1))
-            f.SecondValueText.Text = CStr(cases(s, 2))
+            f.WidthText.Text = CStr(cases(s, 1))
+            f.HeightText.Text = CStr(cases(s, 2))
             f.CountText.Text = CStr(cases(s, 3))
             For t = 0 To 5
                 f.Text5(t).Text = CStr(cases(s, 4 + t))
             Next
-            f.PositiveCheck.Checked = True
+            f.CompressionPositiveCheck.Checked = True
             FourBars(f)
             ' Rb·A + ΣRsc·As, kN, through the section's centroid.
             Dim capacity = (14.5 * cases(s, 10) + 400 * 4 * Math.PI * 100) / 1000
             For Each load In {0.96, 1.04}
-                f.ThirdValueText.Text = Str(load * capacity)
+                f.AxialForceText.Text = Str(load * capacity)
                 f.Text1.Text = Str(-load * 14.5 * cases(s, 10) * cases(s, 11) / 1000000.0)
                 f.Command1.PerformClick()
                 If load < 1 Then Assert.InRange(nkfn, 0.01, 1) Else Assert.Equal(-1, nkfn)
@@ -72,10 +72,10 @@ Public Class SectionCheckTests
 
     <Fact> Public Sub TensionOnConcreteAloneFails()
         Dim f = ReinforcementFormTests.NewForm()
-        f.FirstValueText.Text = "400"
-        f.SecondValueText.Text = "400"
-        f.ThirdValueText.Text = "-10"
-        f.PositiveCheck.Checked = True
+        f.WidthText.Text = "400"
+        f.HeightText.Text = "400"
+        f.AxialForceText.Text = "-10"
+        f.CompressionPositiveCheck.Checked = True
         f.Command1.PerformClick()
         Assert.Equal(-1, nkfn)
         Assert.Equal(-1, nkfm)
@@ -88,12 +88,12 @@ Public Class SectionCheckTests
         i_bur_d_ndm = 500
         jugol = 90
         f.Command4.PerformClick()
-        Assert.Equal(6, f.ResultGrid.Rows)
-        f.ResultGrid.Row = 2
+        Assert.Equal(6, f.BarsGrid.Rows)
+        f.BarsGrid.Row = 2
         Dim expected() As String = {" 2", "-250.0", "0.0", "20", "", "435", "400", "0.025"}
         For c = 0 To 7
-            f.ResultGrid.Col = c
-            Assert.Equal(expected(c), f.ResultGrid.Text & "")
+            f.BarsGrid.Col = c
+            Assert.Equal(expected(c), f.BarsGrid.Text & "")
         Next
     End Sub
 

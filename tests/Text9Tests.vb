@@ -39,10 +39,10 @@ Public Class Text9Tests
         f.Text9.Text = "0.5|0.5|!"
         f.Text9.Text = "0|20|50|1|1|0|600|1500|100|0|435|400|5|0|8|"
         Assert.True(f._Toolbar1_Button6.Checked)
-        Assert.Equal(10, f.ResultGrid.Rows)
-        f.ResultGrid.Row = 3
-        f.ResultGrid.Col = 2
-        Assert.Equal("250.0", f.ResultGrid.Text)
+        Assert.Equal(10, f.BarsGrid.Rows)
+        f.BarsGrid.Row = 3
+        f.BarsGrid.Col = 2
+        Assert.Equal("250.0", f.BarsGrid.Text)
         Assert.InRange(Val(f.Text9.Text), 0.01, 1)
     End Sub
 
