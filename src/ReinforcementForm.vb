@@ -52,18 +52,18 @@ Partial Friend Class ReinforcementForm
         i_bizi = 1
         i_ndm = 1
 
-        Dim simv, semi As Short
+        Dim fieldNo, comma As Short
 
-        Dim iTR As Short
+        Dim pileMode As Short
 
-        Dim fFn As Boolean
+        Dim concreteSection As Boolean
 
-        Dim kk, nz, i, j, nz1, nz2 As Short
+        Dim rowField, nz, i, j, setNo, setCount As Short
         Dim nkfn_, nkfm_ As Single
-        Dim AA As String = Text9.Text
+        Dim packed As String = Text9.Text
         ' A string starting with "end" in any case shuts down. When running as ndm_sys it first
         ' closes Form5 and prodav, then End stops the whole process.
-        If LCase(Microsoft.VisualBasic.Left(AA, 3)) = "end" Then
+        If LCase(Microsoft.VisualBasic.Left(packed, 3)) = "end" Then
 
             If LCase(My.Application.Info.AssemblyName) = "ndm_sys" Then
                 Form5.Close()
@@ -75,36 +75,36 @@ Partial Friend Class ReinforcementForm
 
         ' A trailing "!" marks text this method wrote back as a result, so it is never parsed
         ' again as input; the busy flag is cleared so that the next input is read.
-        If LCase(Microsoft.VisualBasic.Right(AA, 1)) = "!" Then
+        If LCase(Microsoft.VisualBasic.Right(packed, 1)) = "!" Then
             i_bizi = 0
             Exit Sub
         End If
-        Dim AA1 As String
-        AA1 = ""
+        Dim field As String
+        field = ""
         j = 1
 
         ' Each pass of this loop handles one load set. The first pass starts at field -4; later
         ' passes restart at field 1 and skip the header.
-        simv = -4
+        fieldNo = -4
         Do
 
-            ' Builds AA1 one character at a time until it ends with "|". That field is then
-            ' handled, and AA1 is cleared for the next field.
-            For i = j To Len(AA)
+            ' Builds field one character at a time until it ends with "|". The field is then
+            ' handled, and field is cleared for the next one.
+            For i = j To Len(packed)
 
-                AA1 = AA1 & Mid(AA, i, 1)
-                If Microsoft.VisualBasic.Right(AA1, 1) = "|" Then
-                    AA1 = Microsoft.VisualBasic.Left(AA1, Len(AA1) - 1)
-                    semi = InStr(1, AA1, ",", CompareMethod.Text)
+                field = field & Mid(packed, i, 1)
+                If Microsoft.VisualBasic.Right(field, 1) = "|" Then
+                    field = Microsoft.VisualBasic.Left(field, Len(field) - 1)
+                    comma = InStr(1, field, ",", CompareMethod.Text)
                     ' Only the first comma becomes a period, so Val reads "2,5" as 2.5. Val stops
                     ' at a comma, so without this "2,5" would give 2.
-                    If semi > 0 Then AA1 = Microsoft.VisualBasic.Left(AA1, semi - 1) & "." & Microsoft.VisualBasic.Right(AA1, Len(AA1) - semi)
-                    Select Case simv
+                    If comma > 0 Then field = Microsoft.VisualBasic.Left(field, comma - 1) & "." & Microsoft.VisualBasic.Right(field, Len(field) - comma)
+                    Select Case fieldNo
                         Case -4
                             ' A value of zero or more checks both sign boxes; a negative value
                             ' clears both.
-                            i_ndm_otch = Val(AA1)
-                            If Val(AA1) >= 0 Then
+                            i_ndm_otch = Val(field)
+                            If Val(field) >= 0 Then
                                 CompressionPositiveCheck.Checked = True
                                 CheckBox1.Checked = True
                             Else
@@ -113,16 +113,16 @@ Partial Friend Class ReinforcementForm
                                 CheckBox1.Checked = False
                             End If
                         Case -3
-                            i_bur_diam_ndm = Val(AA1)
+                            i_bur_diam_ndm = Val(field)
                             jugol = 0
                         Case -2
-                            i_bur_d_ndm = Val(AA1)
+                            i_bur_d_ndm = Val(field)
                         Case -1
                             ' The mode flag picks toolbar item 1 when it is 0 and item 6
                             ' otherwise. Item 6 is the layout whose only enabled input is
-                            ' Text5(4), which field 2 fills when iTR is 1.
-                            iTR = Val(AA1)
-                            If Val(AA1) = 0 Then
+                            ' Text5(4), which field 2 fills when pileMode is 1.
+                            pileMode = Val(field)
+                            If Val(field) = 0 Then
                                 Toolbar1_ButtonClick(Toolbar1.Items(1), New System.EventArgs())
                                 CType(Toolbar1.Items(1), ToolStripButton).Checked = True
                                 CType(Toolbar1.Items(2), ToolStripButton).Checked = False
@@ -142,59 +142,59 @@ Partial Friend Class ReinforcementForm
                             End If
 
                         Case 0
-                            ' nz2 is the number of load sets in the string, and nz1 counts the set
-                            ' being parsed, starting at 1.
-                            nz2 = Val(AA1)
-                            nz1 = 1
+                            ' setCount is the number of load sets in the string, and setNo counts
+                            ' the set being parsed, starting at 1.
+                            setCount = Val(field)
+                            setNo = 1
                         Case 1
-                            WidthText.Text = AA1
+                            WidthText.Text = field
 
                         Case 2
-                            HeightText.Text = AA1
+                            HeightText.Text = field
                             ' In mode 1, field 2 also goes to Text5(4), and i_bur_d_ndm becomes
                             ' the field value minus twice the header value. For example, 400 with
                             ' a header value of 50 gives 400 - 100 = 300.
-                            If iTR = 1 Then
-                                Text5(4).Text = AA1
-                                i_bur_d_ndm = Val(AA1) - i_bur_d_ndm * 2
+                            If pileMode = 1 Then
+                                Text5(4).Text = field
+                                i_bur_d_ndm = Val(field) - i_bur_d_ndm * 2
                             End If
                         Case 3
-                            AxialForceText.Text = AA1
+                            AxialForceText.Text = field
                         Case 4
-                            Text1.Text = AA1
+                            Text1.Text = field
 
                         Case 5
-                            Text2.Text = AA1
+                            Text2.Text = field
                         Case 6
-                            balka.Text1(5).Text = AA1
+                            balka.Text1(5).Text = field
                         Case 7
 
-                            balka.Text1(6).Text = AA1
+                            balka.Text1(6).Text = field
 
                         Case 8
 
                             ' Leaves only the entry whose index equals the field value checked,
                             ' and clears all 16 when the value is 0 or outside 1..16.
                             For nz = 1 To 16
-                                If nz < 5 Or Val(AA1) <> nz Then
+                                If nz < 5 Or Val(field) <> nz Then
                                     balka.m(nz).Checked = False
                                 End If
-                                If Val(AA1) = 0 Then
+                                If Val(field) = 0 Then
                                     balka.m(nz).Checked = False
                                 End If
-                                If Val(AA1) = nz Then
+                                If Val(field) = nz Then
                                     balka.m(nz).Checked = True
                                 End If
                             Next
 
                         Case 9
 
-                            If Val(AA1) = 0 Then
-                                ' fFn chooses whether field 10 and the next field go to TextBox1
-                                ' and TextBox2 or describe reinforcement rows.
-                                fFn = False
+                            If Val(field) = 0 Then
+                                ' concreteSection chooses whether field 10 and the next field go to
+                                ' TextBox1 and TextBox2 or describe reinforcement rows.
+                                concreteSection = False
                             Else
-                                fFn = True
+                                concreteSection = True
 
                             End If
                         Case 10
@@ -205,23 +205,23 @@ Partial Friend Class ReinforcementForm
                             BarsGrid.Rows = 2
                             BarsGrid.Row = 1
                             nz = -1
-                            If fFn = True Then
+                            If concreteSection = True Then
 
-                                TextBox1.Text = AA1
+                                TextBox1.Text = field
                             Else
                                 ' For n rows the grid gets n + 2 rows: the header, data rows 1..n,
                                 ' and one spare row. Row Rows - 2 is therefore the last data row.
                                 ' A count of 0 ends this set's parsing with no rows.
-                                If Val(AA1) > 0 Then BarsGrid.Rows = CInt(Val(AA1) + 2)
-                                If Val(AA1) = 0 Then Exit For
+                                If Val(field) > 0 Then BarsGrid.Rows = CInt(Val(field) + 2)
+                                If Val(field) = 0 Then Exit For
 
-                                kk = 0
+                                rowField = 0
 
                                 ' In mode 1 the count is stored in i_bur_kol_ndm, the grid is
                                 ' emptied again, and Command4_Click takes over instead of reading
                                 ' row fields.
-                                If iTR = 1 Then
-                                    i_bur_kol_ndm = Val(AA1)
+                                If pileMode = 1 Then
+                                    i_bur_kol_ndm = Val(field)
                                     BarsGrid.Rows = 1
                                     BarsGrid.Rows = 2
                                     Command4_Click(Command4, New System.EventArgs())
@@ -230,33 +230,33 @@ Partial Friend Class ReinforcementForm
                             End If
 
 
-                        ' nz is set to -1 at field 10 in both paths. Because nz and simv then grow
-                        ' together, 11 + nz equals simv for every later field of the set, so Qy or
+                        ' nz is set to -1 at field 10 in both paths. Because nz and fieldNo then grow
+                        ' together, 11 + nz equals fieldNo for every later field of the set, so Qy or
                         ' each row field lands here.
                         Case 11 + nz
-                            If fFn = True Then
-                                TextBox2.Text = AA1
+                            If concreteSection = True Then
+                                TextBox2.Text = field
                                 Exit For
 
                             End If
-                            ' kk counts the fields of one row, 1 to 5. Str puts a space before a
+                            ' rowField counts the fields of one row, 1 to 5. Str puts a space before a
                             ' positive number, so row 1 is written as " 1" in column 0.
-                            If kk = 1 Then '  Тестим то количество.
+                            If rowField = 1 Then '  Тестим то количество.
                                 BarsGrid.Col = 0
                                 BarsGrid.Text = Str(BarsGrid.Row)
                                 BarsGrid.Col = 1
-                                BarsGrid.Text = AA1
+                                BarsGrid.Text = field
                             End If
-                            If kk > 1 And kk < 4 Then
-                                BarsGrid.Col = kk
-                                BarsGrid.Text = AA1
+                            If rowField > 1 And rowField < 4 Then
+                                BarsGrid.Col = rowField
+                                BarsGrid.Text = field
                             End If
                             ' Fields 4 and 5 go to columns 5 and 6, so column 4 is left untouched.
                             ' With field 5, column 7 also gets the fixed text "0.025".
-                            If kk >= 4 Then
-                                BarsGrid.Col = kk + 1
-                                BarsGrid.Text = AA1
-                                If kk = 5 Then
+                            If rowField >= 4 Then
+                                BarsGrid.Col = rowField + 1
+                                BarsGrid.Text = field
+                                If rowField = 5 Then
                                     BarsGrid.Col = 7
                                     BarsGrid.Text = "0.025"
                                 End If
@@ -266,9 +266,9 @@ Partial Friend Class ReinforcementForm
                             ' After five fields the next row starts, unless this was the last data
                             ' row. With a count of 2, ten row fields fill rows 1 and 2, and then
                             ' parsing of the set stops.
-                            If kk = 5 Then
+                            If rowField = 5 Then
                                 If BarsGrid.Row < BarsGrid.Rows - 2 Then
-                                    kk = 0
+                                    rowField = 0
                                     BarsGrid.Row = BarsGrid.Row + 1
                                 Else
                                     Exit For
@@ -281,9 +281,9 @@ Partial Friend Class ReinforcementForm
                     ' These counters advance once per field for every field, whichever case
                     ' matched.
                     nz = nz + 1
-                    kk = kk + 1
-                    AA1 = ""
-                    simv = simv + 1
+                    rowField = rowField + 1
+                    field = ""
+                    fieldNo = fieldNo + 1
 
                 End If
 
@@ -304,11 +304,11 @@ Partial Friend Class ReinforcementForm
 
             ' The first set of several seeds the running results. Each later set keeps the larger
             ' factor, but once a result is -1 it stays -1.
-            If (nz2 > 1 And nz1 = 1) Then
+            If (setCount > 1 And setNo = 1) Then
                 nkfn_ = nkfn
                 nkfm_ = nkfm
             End If
-            If (nz2 > 1 And nz1 > 1) Then
+            If (setCount > 1 And setNo > 1) Then
                 If nkfn_ < nkfn And nkfn_ <> -1 Then nkfn_ = nkfn
                 If nkfm_ < nkfm And nkfm_ <> -1 Then nkfm_ = nkfm
                 If nkfn = -1 Then nkfn_ = -1
@@ -323,20 +323,20 @@ Partial Friend Class ReinforcementForm
             If nkfn_ > 1 Then nkfn_ = -1
             ' With a single set the two factors are written, for example "0.725|-1.0|!", and the
             ' method goes on to write the file.
-            If nz2 = 1 Then
+            If setCount = 1 Then
                 Text9.Text = Format(nkfn, "0.0##") & "|" & Format(nkfm, "0.0##") & "|!"
                 Exit Do
             End If
             ' After the last of several sets the combined factors are returned in Text9, with no
             ' file written.
-            If nz1 = nz2 Then
+            If setNo = setCount Then
                 Text9.Text = Format(nkfn_, "0.0##") & "|" & Format(nkfm_, "0.0##") & "|!"
                 i_bizi = 0
                 Exit Sub
             End If
-            nz1 = nz1 + 1
-            simv = 1
-            AA1 = ""
+            setNo = setNo + 1
+            fieldNo = 1
+            field = ""
         Loop
 
         ' Only the single-set result reaches the file ndm_tr_xxx under stempdir_. Form5.TextBox1
@@ -373,19 +373,19 @@ Partial Friend Class ReinforcementForm
         ElseIf Button.Owner.Items.IndexOf(Button) = 7 And _Toolbar1_Button7.Checked <> -1 Then
             _Toolbar1_Button7.Checked = True
         Else
-            Dim msgb As Short
+            Dim i As Short
             ' For item 1, all of Label1(1..7), CountText and Text5(0..5) are disabled, and only
             ' WidthText and HeightText stay enabled. Every other item clears Check2, and
             ' Check2_CheckedChanged pairs Check2 with _Toolbar1_Button1.
             If Button.Owner.Items.IndexOf(Button) = 1 Then
                 Image1.Image = Image.FromFile(sdir_ + "s1-1.gif")
-                For msgb = 1 To 7
-                    Label1(msgb).Enabled = False
-                Next msgb
+                For i = 1 To 7
+                    Label1(i).Enabled = False
+                Next i
                 CountText.Enabled = False
-                For msgb = 0 To 5
-                    Text5(msgb).Enabled = False
-                Next msgb
+                For i = 0 To 5
+                    Text5(i).Enabled = False
+                Next i
 
                 Label1(0).Enabled = True
                 Label2.Enabled = True
@@ -405,20 +405,20 @@ Partial Friend Class ReinforcementForm
             ' item 3 enables Label1(1..5) and Text5(0..3).
             If Button.Owner.Items.IndexOf(Button) = 2 Then
                 Image1.Image = Image.FromFile(sdir_ + "s2-1.gif")
-                For msgb = 1 To 4
-                    Label1(msgb).Enabled = True
-                Next msgb
-                For msgb = 5 To 7
-                    Label1(msgb).Enabled = False
-                Next msgb
+                For i = 1 To 4
+                    Label1(i).Enabled = True
+                Next i
+                For i = 5 To 7
+                    Label1(i).Enabled = False
+                Next i
 
                 CountText.Enabled = True
-                For msgb = 0 To 2
-                    Text5(msgb).Enabled = True
-                Next msgb
-                For msgb = 3 To 5
-                    Text5(msgb).Enabled = False
-                Next msgb
+                For i = 0 To 2
+                    Text5(i).Enabled = True
+                Next i
+                For i = 3 To 5
+                    Text5(i).Enabled = False
+                Next i
 
                 Label1(0).Enabled = True
                 Label2.Enabled = True
@@ -433,20 +433,20 @@ Partial Friend Class ReinforcementForm
             End If
             If Button.Owner.Items.IndexOf(Button) = 3 Then
                 Image1.Image = Image.FromFile(sdir_ + "s3-1.gif")
-                For msgb = 1 To 5
-                    Label1(msgb).Enabled = True
-                Next msgb
-                For msgb = 6 To 7
-                    Label1(msgb).Enabled = False
-                Next msgb
+                For i = 1 To 5
+                    Label1(i).Enabled = True
+                Next i
+                For i = 6 To 7
+                    Label1(i).Enabled = False
+                Next i
 
                 CountText.Enabled = True
-                For msgb = 0 To 3
-                    Text5(msgb).Enabled = True
-                Next msgb
-                For msgb = 4 To 5
-                    Text5(msgb).Enabled = False
-                Next msgb
+                For i = 0 To 3
+                    Text5(i).Enabled = True
+                Next i
+                For i = 4 To 5
+                    Text5(i).Enabled = False
+                Next i
 
                 Label1(0).Enabled = True
                 Label2.Enabled = True
@@ -483,20 +483,20 @@ Partial Friend Class ReinforcementForm
                     _Toolbar1_Button6.Checked = False
                     _Toolbar1_Button7.Checked = False
                 End If
-                For msgb = 1 To 5
-                    Label1(msgb).Enabled = True
-                Next msgb
-                For msgb = 6 To 7
-                    Label1(msgb).Enabled = False
-                Next msgb
+                For i = 1 To 5
+                    Label1(i).Enabled = True
+                Next i
+                For i = 6 To 7
+                    Label1(i).Enabled = False
+                Next i
 
                 CountText.Enabled = False
-                For msgb = 0 To 3
-                    Text5(msgb).Enabled = True
-                Next msgb
-                For msgb = 4 To 5
-                    Text5(msgb).Enabled = False
-                Next msgb
+                For i = 0 To 3
+                    Text5(i).Enabled = True
+                Next i
+                For i = 4 To 5
+                    Text5(i).Enabled = False
+                Next i
 
                 Label1(0).Enabled = True
                 Label2.Enabled = False
@@ -530,20 +530,20 @@ Partial Friend Class ReinforcementForm
                     _Toolbar1_Button1.Checked = False
                 End If
 
-                For msgb = 1 To 5
-                    Label1(msgb).Enabled = False
-                Next msgb
-                For msgb = 6 To 7
-                    Label1(msgb).Enabled = True
-                Next msgb
+                For i = 1 To 5
+                    Label1(i).Enabled = False
+                Next i
+                For i = 6 To 7
+                    Label1(i).Enabled = True
+                Next i
 
                 CountText.Enabled = False
-                For msgb = 0 To 3
-                    Text5(msgb).Enabled = False
-                Next msgb
-                For msgb = 4 To 5
-                    Text5(msgb).Enabled = True
-                Next msgb
+                For i = 0 To 3
+                    Text5(i).Enabled = False
+                Next i
+                For i = 4 To 5
+                    Text5(i).Enabled = True
+                Next i
 
                 Label1(0).Enabled = False
                 Label2.Enabled = False
@@ -551,12 +551,12 @@ Partial Friend Class ReinforcementForm
                 HeightText.Enabled = False
                 ' Item 6 leaves only Label1(6) and Text5(4) enabled.
                 If Button.Owner.Items.IndexOf(Button) = 6 Then
-                    For msgb = 7 To 7
-                        Label1(msgb).Enabled = False
-                    Next msgb
-                    For msgb = 5 To 5
-                        Text5(msgb).Enabled = False
-                    Next msgb
+                    For i = 7 To 7
+                        Label1(i).Enabled = False
+                    Next i
+                    For i = 5 To 5
+                        Text5(i).Enabled = False
+                    Next i
                 End If
             End If
 
@@ -591,9 +591,9 @@ Partial Friend Class ReinforcementForm
 
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Dim kg2, ky2 As String
-        kg2 = Text1.Text
-        ky2 = Text2.Text
+        Dim savedMx, savedMy As String
+        savedMx = Text1.Text
+        savedMy = Text2.Text
         ' Text1 and Text2 are blanked while rej is 1 for the calculation. Afterwards the user's
         ' text is put back, and Label17 and Text8 are hidden.
         Text1.Text = ""
@@ -605,26 +605,26 @@ Partial Friend Class ReinforcementForm
         rej = 0
         Label17.Visible = False
         Text8.Visible = False
-        Text1.Text = kg2
-        Text2.Text = ky2
+        Text1.Text = savedMx
+        Text2.Text = savedMy
 
     End Sub
 
 
     Private Sub Command1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Command1.Click
-        Dim kg2, ky2, kg5 As String
+        Dim savedMx, savedMy, savedN As String
         ' AxialForceText, Text1 and Text2 are saved here and restored after ndm_ras, so any change
         ' the calculation makes to them is undone.
-        kg5 = AxialForceText.Text
-        kg2 = Text1.Text
-        ky2 = Text2.Text
+        savedN = AxialForceText.Text
+        savedMx = Text1.Text
+        savedMy = Text2.Text
         ' With only one grid row after the header and item 1 checked, Check2 is set, which
         ' Check2_CheckedChanged uses to enable TextBox1 and TextBox2.
         If BarsGrid.Rows = 2 And _Toolbar1_Button1.Checked = True Then Check2.Checked = True
         ndm_ras()
-        AxialForceText.Text = kg5
-        Text1.Text = kg2
-        Text2.Text = ky2
+        AxialForceText.Text = savedN
+        Text1.Text = savedMx
+        Text2.Text = savedMy
     End Sub
 
 
@@ -658,18 +658,18 @@ Partial Friend Class ReinforcementForm
 
     Private Sub TextBox1_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TextBox1.TextChanged
 
-        Dim Text As String
-        Dim semi As Short
-        Text = TextBox1.Text
-        semi = InStr(1, Text, ",", CompareMethod.Text)
+        Dim value As String
+        Dim comma As Short
+        value = TextBox1.Text
+        comma = InStr(1, value, ",", CompareMethod.Text)
         ' The first comma is replaced with a period, and the caret goes right after it. For
         ' example, "1,5" gives "1.5" with the caret at position 2. Setting Text raises this event
         ' again, but no comma is left, so it stops.
-        If semi > 0 Then
+        If comma > 0 Then
 
-            Text = Microsoft.VisualBasic.Left(Text, semi - 1) & "." & Microsoft.VisualBasic.Right(Text, Len(Text) - semi)
-            TextBox1.Text = Text
-            TextBox1.SelectionStart = semi
+            value = Microsoft.VisualBasic.Left(value, comma - 1) & "." & Microsoft.VisualBasic.Right(value, Len(value) - comma)
+            TextBox1.Text = value
+            TextBox1.SelectionStart = comma
             TextBox1.SelectionLength = 0
         End If
 
@@ -678,17 +678,17 @@ Partial Friend Class ReinforcementForm
 
 
     Private Sub TextBox2_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TextBox2.TextChanged
-        Dim Text As String
-        Dim semi As Short
-        Text = TextBox2.Text
-        semi = InStr(1, Text, ",", CompareMethod.Text)
+        Dim value As String
+        Dim comma As Short
+        value = TextBox2.Text
+        comma = InStr(1, value, ",", CompareMethod.Text)
         ' This mirrors TextBox1_TextChanged: the first comma becomes a period and the caret is
         ' placed after it.
-        If semi > 0 Then
+        If comma > 0 Then
 
-            Text = Microsoft.VisualBasic.Left(Text, semi - 1) & "." & Microsoft.VisualBasic.Right(Text, Len(Text) - semi)
-            TextBox2.Text = Text
-            TextBox2.SelectionStart = semi
+            value = Microsoft.VisualBasic.Left(value, comma - 1) & "." & Microsoft.VisualBasic.Right(value, Len(value) - comma)
+            TextBox2.Text = value
+            TextBox2.SelectionStart = comma
             TextBox2.SelectionLength = 0
         End If
 
