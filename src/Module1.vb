@@ -126,7 +126,7 @@ Module Module1
             Dim Km(2, 2) As Double
             ' Strain e = p(0) + p(1)·y + p(2)·x; each pass solves Km·p = F with the fibers' secant moduli.
             For pass = 1 To 500
-                Array.Clear(Km, 0, 9)
+                Array.Clear(Km, 0, Km.Length)
                 For k = 0 To nf - 1
                     e = Strain(k)
                     E0 = fa(k) * If(e = 0, fE0(k), Stress(k, e) / e)

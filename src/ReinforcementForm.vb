@@ -212,7 +212,7 @@ Partial Friend Class ReinforcementForm
                                 ' For n rows the grid gets n + 2 rows: the header, data rows 1..n,
                                 ' and one spare row. Row Rows - 2 is therefore the last data row.
                                 ' A count of 0 ends this set's parsing with no rows.
-                                If Val(field) > 0 Then BarsGrid.Rows = CInt(Val(field) + 2)
+                                If Val(field) > 0 Then BarsGrid.Rows = Val(field) + 2
                                 If Val(field) = 0 Then Exit For
 
                                 rowField = 0
@@ -289,7 +289,6 @@ Partial Friend Class ReinforcementForm
 
 
             Next
-            j = i
             ' The next set's scan starts just after the "|" where the previous scan stopped. If
             ' the scan reached the end of the text, j lies past it and the next scan reads
             ' nothing.
